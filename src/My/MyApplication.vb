@@ -1,0 +1,7 @@
+Imports Microsoft.VisualBasic.ApplicationServices
+
+Namespace My
+    Partial Friend Class MyApplication
+
+    End Class
+End Namespace
