@@ -22,7 +22,7 @@ Public Class dlgUniquesEntry
         If Not FrmMain.umap.map.ContainsKey(NewEntry.stem) Then
             FrmMain.umap.add(NewEntry)
         Else
-            FrmMain.umap.update(NewEntry, NewEntry)
+            FrmMain.umap.update(ExistingEntry, NewEntry)
         End If
 
         Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -36,13 +36,20 @@ Public Class dlgUniquesEntry
 
     Private Sub dlgUniquesEntry_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' With no ItemToEdit the dialog opens blank; an unknown word only prefills the vowelled
-        ' field.
+        ' field, and a known one shows the first entry under it.
         If ItemToEdit Is Nothing Then Exit Sub
         If Not FrmMain.umap.map.ContainsKey(ItemToEdit) Then
             Stem.Text = ItemToEdit
         Else
             Dim uniquesArray As ArrayList = FrmMain.umap.map.Item(ItemToEdit)
             '' for now we only handle simple cases.
+            ExistingEntry = uniquesArray(0)
+            Stem.Text = ExistingEntry.stem
+            Irregular_Plural.Text = ExistingEntry.irregular_plural
+            Stem_Small.Text = ExistingEntry.stem_small
+            Part.Text = ExistingEntry.part
+            Gender.Text = ExistingEntry.gender
+            Meaning.Text = ExistingEntry.meaning
         End If
     End Sub
 

@@ -95,4 +95,26 @@ Public Class FrmMainTests
         restarted.ReadFromDisk()
         Assert.Equal(Word & vbTab & vbTab & Word & vbTab & vbTab & vbTab & vbTab & "son" & vbNewLine, restarted.ToString)
     End Sub
+
+    <Fact>
+    Public Sub EditsAWordThroughTheEntryDialogAndCancelKeepsIt()
+        Dim line As String = Word & vbTab & "plural" & vbTab & "br" & vbTab & "noun" & vbTab & "m" & vbTab & vbTab
+        Dim main As FrmMain = MainWithDictionary(line & "son" & vbNewLine)
+        Dim fileName As String = main.umap.uniquesFileName
+        Dim before As String = File.ReadAllText(fileName)
+        AnswerEntryDialog(main, Function(dlg)
+                                    dlg.Meaning.Text = "daughter"
+                                    Return dlg.Cancel_Button
+                                End Function)
+        Assert.Equal(before, File.ReadAllText(fileName))
+
+        Dim shown As String = ""
+        AnswerEntryDialog(main, Function(dlg)
+                                    shown = String.Join(vbTab, dlg.Stem.Text, dlg.Irregular_Plural.Text, dlg.Stem_Small.Text, dlg.Part.Text, dlg.Gender.Text, "", dlg.Meaning.Text)
+                                    dlg.Meaning.Text = "daughter"
+                                    Return dlg.OK_Button
+                                End Function)
+        Assert.Equal(line & "son", shown)
+        Assert.Equal(line & "daughter" & vbNewLine, File.ReadAllText(fileName))
+    End Sub
 End Class
