@@ -6,6 +6,7 @@ Public Class dlgUniquesEntry
     Public ItemToEdit As String
 
     Dim ExistingEntry As New clsUniques
+    Dim CopiedStem As String = ""
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         ' Build a new Uniques record from the entry fields
@@ -58,10 +59,11 @@ Public Class dlgUniquesEntry
     End Sub
 
     Private Sub Stem_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Stem.TextChanged
-        ' Copies the vowelled word only while the consonant-only field is empty, so edits to Stem
-        ' after the first keystroke no longer carry over.
-        If Stem_Small.Text = "" Then
+        ' Copies the vowelled word while the consonant-only field still holds the last copy, so it
+        ' follows each keystroke in Stem, but not once that field holds other text.
+        If Stem_Small.Text = CopiedStem Then
             Stem_Small.Text = Stem.Text
+            CopiedStem = Stem.Text
         End If
     End Sub
 
