@@ -17,6 +17,8 @@ Public Class dlgUniquesEntry
         NewEntry.part = Part.Text
         NewEntry.gender = Gender.Text
         NewEntry.meaning = Meaning.Text
+        ' The dialog has no number field, so an edited entry keeps its own.
+        NewEntry.number = ExistingEntry.number
 
         ' The vowelled stem is the map key; a stem already present goes to update rather than
         ' being added twice.

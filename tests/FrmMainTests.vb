@@ -98,7 +98,7 @@ Public Class FrmMainTests
 
     <Fact>
     Public Sub EditsAWordThroughTheEntryDialogAndCancelKeepsIt()
-        Dim line As String = Word & vbTab & "plural" & vbTab & "br" & vbTab & "noun" & vbTab & "m" & vbTab & vbTab
+        Dim line As String = Word & vbTab & "plural" & vbTab & "br" & vbTab & "noun" & vbTab & "m" & vbTab & "sg" & vbTab
         Dim main As FrmMain = MainWithDictionary(line & "son" & vbNewLine)
         Dim fileName As String = main.umap.uniquesFileName
         Dim before As String = File.ReadAllText(fileName)
@@ -110,7 +110,7 @@ Public Class FrmMainTests
 
         Dim shown As String = ""
         AnswerEntryDialog(main, Function(dlg)
-                                    shown = String.Join(vbTab, dlg.Stem.Text, dlg.Irregular_Plural.Text, dlg.Stem_Small.Text, dlg.Part.Text, dlg.Gender.Text, "", dlg.Meaning.Text)
+                                    shown = String.Join(vbTab, dlg.Stem.Text, dlg.Irregular_Plural.Text, dlg.Stem_Small.Text, dlg.Part.Text, dlg.Gender.Text, "sg", dlg.Meaning.Text)
                                     dlg.Meaning.Text = "daughter"
                                     Return dlg.OK_Button
                                 End Function)
