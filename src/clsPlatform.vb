@@ -60,7 +60,6 @@ Public Class clsPlatform
         Dim s As String
         Dim CurrKBCode, CurrKBHex, CurrKBName As String
         Dim CurrKB(50) As Integer
-        Dim CurrKB_Long As Long
         Dim CurrKBList As ArrayList = New ArrayList
         Dim SyriacKeyboardFound As Boolean
 
@@ -73,7 +72,7 @@ Public Class clsPlatform
         ' The current layout is saved because the loop below activates every installed layout in
         ' turn.
         OriginalKeyboardCode = GetKeyboardLayout(0)
-        CurrKB_Long = GetKeyboardLayoutName(s)
+        GetKeyboardLayoutName(s)
         CurrKBCode = s.Substring(0, 8)
         ' The "&H" prefix lets the string convert to a number when it is passed to pfGLI, e.g.
         ' "00000409" becomes &H00000409 = 1033.
@@ -84,14 +83,14 @@ Public Class clsPlatform
 
         ' The array has 51 slots but the API may fill at most 50, so the last slot stays 0 and the
         ' loop always stops by then.
-        CurrKB_Long = GetKeyboardLayoutList(50, CurrKB(0))
+        GetKeyboardLayoutList(50, CurrKB(0))
         For i = 0 To UBound(CurrKB)
             If CurrKB(i) = 0 Then Exit For
 
             ' GetKeyboardLayoutName only reports the active layout, so each layout must be
             ' activated before it can be named.
-            CurrKB_Long = ActivateKeyboardLayout(CurrKB(i), 0)
-            CurrKB_Long = GetKeyboardLayoutName(s)
+            ActivateKeyboardLayout(CurrKB(i), 0)
+            GetKeyboardLayoutName(s)
             CurrKBCode = s.Substring(0, 8)
             CurrKBHex = "&H" & CurrKBCode
             CurrKBName = pfGLI(CurrKBHex, LOCALE_SLANGUAGE)

@@ -17,9 +17,7 @@ Public Class clsUniques
 
     Public Sub setValues(ByVal s As String)
         Dim v() As String
-        Dim t As String
-        t = s
-        v = t.Split(vbTab)
+        v = s.Split(vbTab)
         ' Fewer than seven fields throws. Fields after the seventh are ignored.
         If v.Length < 7 Then Throw New Exception("String to store '" & s & "' must have 7 items tab separated -- has only " & v.Length.ToString)
         stem = v(0)
