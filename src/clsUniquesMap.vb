@@ -88,16 +88,16 @@ Public Class clsUniquesMap
     ''' lines before it stay added.
     ''' </summary>
     Public Sub SetValues(ByVal s As String)
-        Dim uniques() As String
-        Dim u As String
+        Dim lines() As String
+        Dim line As String
         Dim uniques_item As clsUniques
-        uniques = Strings.Split(s, vbNewLine)
-        For Each u In uniques
-            If u = "" Then Continue For
+        lines = Strings.Split(s, vbNewLine)
+        For Each line In lines
+            If line = "" Then Continue For
             uniques_item = New clsUniques
-            uniques_item.setValues(u)
+            uniques_item.setValues(line)
             add(uniques_item)
-        Next u
+        Next line
     End Sub ' set values
 
     Public Sub ReadFromDisk()
