@@ -74,10 +74,10 @@ Public Class clsPlatform
         OriginalKeyboardCode = GetKeyboardLayout(0)
         GetKeyboardLayoutName(s)
         CurrKBCode = s.Substring(0, 8)
-        ' The "&H" prefix lets the string convert to a number when it is passed to pfGLI, e.g.
-        ' "00000409" becomes &H00000409 = 1033.
+        ' The "&H" prefix lets the string convert to a number when it is passed to GetLocaleText,
+        ' e.g. "00000409" becomes &H00000409 = 1033.
         CurrKBHex = "&H" & CurrKBCode
-        CurrKBName = pfGLI(CurrKBHex, LOCALE_SLANGUAGE)
+        CurrKBName = GetLocaleText(CurrKBHex, LOCALE_SLANGUAGE)
         If Not CurrKBName.Contains("English") Then MsgBox("Your keyboard is currently not set to English, but to " & CurrKBName & ".  It will be reset to English.", MsgBoxStyle.Exclamation)
 
 
@@ -93,7 +93,7 @@ Public Class clsPlatform
             GetKeyboardLayoutName(s)
             CurrKBCode = s.Substring(0, 8)
             CurrKBHex = "&H" & CurrKBCode
-            CurrKBName = pfGLI(CurrKBHex, LOCALE_SLANGUAGE)
+            CurrKBName = GetLocaleText(CurrKBHex, LOCALE_SLANGUAGE)
 
             ' If several Syriac layouts are installed, the last one found is kept.
             If CurrKBName.Contains("Syriac") Then
@@ -119,12 +119,12 @@ Public Class clsPlatform
     ''' Returns the requested locale text for an LCID. The result is limited to the length of this
     ''' space-filled buffer.
     ''' </summary>
-    Private Function pfGLI(ByVal m_LocaleLCID As Long, ByVal reqInfo As Integer) As String
+    Private Function GetLocaleText(ByVal LocaleLCID As Long, ByVal reqInfo As Integer) As String
         Dim sRtn As String
 
         sRtn = "                                                              "
-        GetLocaleInfo(CInt(m_LocaleLCID), reqInfo, sRtn, sRtn.Length)
-        pfGLI = StripNull(sRtn)
+        GetLocaleInfo(CInt(LocaleLCID), reqInfo, sRtn, sRtn.Length)
+        GetLocaleText = StripNull(sRtn)
     End Function
     ''' <summary>
     ''' Returns the text before the first null, an empty string if the null comes first, or the
